@@ -54,6 +54,9 @@ Public Class Form1
         Dim FileNumber As Integer
         FileWriteData = False
         FileNumber = FreeFile()
+        ' Output mode empties an existing file, which Binary mode alone does not.
+        FileOpen(FileNumber, FilePath, OpenMode.Output)
+        FileClose(FileNumber)
         FileOpen(FileNumber, FilePath, OpenMode.Binary, OpenAccess.Write, OpenShare.Shared)
         FilePut(FileNumber, FileData)
         FileClose()
@@ -180,6 +183,8 @@ Public Class Form1
         ' thread speaks the text as it was when it started.
         ActualizaDatos()
         Hilo0.Start()
+        ' The form's autoscaling has moved the controls once more since the first Resize.
+        Form1_Resize(Nothing, Nothing)
     End Sub
 
     Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
