@@ -10,7 +10,7 @@ Public Class SpVoice
     Public Property Voice As SpObjectToken
 
     Public Function GetVoices() As List(Of SpObjectToken)
-        Dim Archivo = Path.Combine(Path.GetDirectoryName(GetType(SpVoice).Assembly.Location), "voices.txt")
+        Dim Archivo = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "voices.txt")
         Return File.ReadAllLines(Archivo).Where(Function(Linea) Linea.Trim() <> "").Select(Function(Linea) New SpObjectToken(Linea.Trim())).ToList()
     End Function
 
