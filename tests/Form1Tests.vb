@@ -88,6 +88,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub CopiarThenPegarRestoresTheEditorText()
+        Using Formulario = Muestra(New StringWriter)
+            Formulario.TextBox1.Text = "Texto copiado"
+            Formulario.CopiarToolStripMenuItem.PerformClick()
+            Formulario.TextBox1.Text = "otro"
+            Formulario.MenuPegar.PerformClick()
+            Assert.Equal("Texto copiado", Formulario.TextBox1.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AboutBoxShowsTheVersionAndAceptarClosesIt()
         Dim Version As String = Nothing
         Dim Caja As AboutBox1 = Nothing
