@@ -235,9 +235,9 @@ Public Class Form1
         If DialogoGuardar.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' ".txt" is added unless the chosen name already ends with it, in any case.
             If LCase(Strings.Right(DialogoGuardar.FileName, 4)) = ".txt" Then
-                FileWriteData(DialogoGuardar.FileName, TextBox1.Text)
+                If Not FileWriteData(DialogoGuardar.FileName, TextBox1.Text) Then Mensaje = "File Not Saved"
             Else
-                FileWriteData((DialogoGuardar.FileName & ".txt"), TextBox1.Text)
+                If Not FileWriteData((DialogoGuardar.FileName & ".txt"), TextBox1.Text) Then Mensaje = "File Not Saved"
             End If
         End If
     End Sub

@@ -133,6 +133,16 @@ Public Class Form1Tests
             File.Delete(Archivo)
             Assert.Null(Formulario.FileReadData(Archivo))
             Assert.False(Formulario.FileWriteData(Path.Combine(Path.GetTempPath(), "NoSuchFolder", "a.txt"), "x"))
+            ' Guardar into that folder through the menu: the Save dialog is accepted, and the status line tells.
+            Dim Acepta As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler Acepta.Tick, Sub()
+                                        Acepta.Stop()
+                                        Application.OpenForms.Cast(Of Form)().Last().AcceptButton.PerformClick()
+                                    End Sub
+            Acepta.Start()
+            Formulario.DialogoGuardar.FileName = Path.Combine(Path.GetTempPath(), "NoSuchFolder", "a.txt")
+            Formulario.MenuGuardar.PerformClick()
+            Assert.Equal("File Not Saved", Formulario.Mensaje)
         End Using
     End Sub
 End Class
