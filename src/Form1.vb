@@ -22,7 +22,9 @@ Public Class Form1
     End Sub
 
     Public Sub CierraDatos()
-        Mensaje = "Finalize Read"
+        On Error Resume Next
+        ' Called from the reading thread: Mensaje is set on the form's thread, as the timer reads it.
+        Invoke(Sub() Mensaje = "Finalize Read")
     End Sub
 
     Public Sub LeamosElTexto()
@@ -37,7 +39,8 @@ Public Class Form1
         ' The voice is chosen by comparing TextBox2 with each installed voice description,
         ' ignoring case. If nothing matches, SAPI's default voice speaks.
         If Procedencia <> Nothing Then
-            ActualizaDatos()
+            ' This runs on the reading thread: the text boxes are read on the form's thread.
+            Invoke(New MethodInvoker(AddressOf ActualizaDatos))
             For Each Voz In VozSalida.GetVoices
                 If LCase(Procedencia) = LCase(Voz.GetDescription) Then
                     VozSalida.Voice = Voz
@@ -247,7 +250,9 @@ Public Class Form1
         DialogoAbrir.Filter = "Archivo de Texto(.txt)|*.txt"
         DialogoAbrir.Multiselect = False
         If DialogoAbrir.ShowDialog = Windows.Forms.DialogResult.OK Then
-            TextBox1.Text = FileReadData(DialogoAbrir.FileName)
+            Dim TextoAbierto As String = FileReadData(DialogoAbrir.FileName)
+            ' FileReadData gives Nothing when the file cannot be opened: the editor keeps its text.
+            If TextoAbierto Is Nothing Then Mensaje = "File Not Opened" Else TextBox1.Text = TextoAbierto
         End If
     End Sub
 
@@ -314,5 +319,6 @@ Public Class Form1
         AcercaDeProgramaFW.ShowDialog()
         ' ShowDialog returns only after the box has been closed.
         AcercaDeProgramaFW.Close()
+        AcercaDeProgramaFW.Dispose()
     End Sub
 End Class
