@@ -72,7 +72,7 @@ Public Class Form1
         Dim FileNumber As Integer
         Dim i As Long
         Dim FileLength As Long
-        Dim TempFileData2 As String = Nothing
+        Dim TempFileData As String = Nothing
         Dim FileData As String = Nothing
         FileReadData = Nothing
         FileNumber = FreeFile()
@@ -88,19 +88,19 @@ Public Class Form1
                 For i = 1 To FileLength Step 50000
                     If (FileLength - i) < 50000 Then 'Is possible No Need Check if File Position is Greater Than FileLength Variable.
                         ' The length of the Space buffer sets how many characters FileGet reads.
-                        TempFileData2 = Space((FileLength - i + 1))
-                        FileGet(FileNumber, TempFileData2)
-                        FileData = FileData & TempFileData2
+                        TempFileData = Space((FileLength - i + 1))
+                        FileGet(FileNumber, TempFileData)
+                        FileData = FileData & TempFileData
                         Exit For
                     End If
-                    TempFileData2 = Space(50000)
-                    FileGet(FileNumber, TempFileData2)
-                    FileData = FileData & TempFileData2
+                    TempFileData = Space(50000)
+                    FileGet(FileNumber, TempFileData)
+                    FileData = FileData & TempFileData
                 Next
             Else
-                TempFileData2 = Space(CInt(FileLength))
-                FileGet(FileNumber, TempFileData2)
-                FileData = TempFileData2
+                TempFileData = Space(CInt(FileLength))
+                FileGet(FileNumber, TempFileData)
+                FileData = TempFileData
             End If
             FileReadData = FileData
         End If
@@ -181,11 +181,11 @@ Public Class Form1
             TextBox1.Text = "Welcome " & UserName() & "." & vbCrLf & "I Am Your Personal Voice Assistant." & vbCrLf & "Write Here The Text You Want Me To Read."
         End If
         'Multi Threading
-        Dim Hilo0 = New Thread(AddressOf LeamosElTexto)
+        Dim Hilo = New Thread(AddressOf LeamosElTexto)
         ' TextoALeer is filled on the form's thread before the reading thread starts, so the
         ' thread speaks the text as it was when it started.
         ActualizaDatos()
-        Hilo0.Start()
+        Hilo.Start()
         ' The form's autoscaling has moved the controls once more since the first Resize.
         Form1_Resize(Nothing, Nothing)
     End Sub
@@ -220,16 +220,16 @@ Public Class Form1
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         On Error Resume Next
-        Dim Hilo0 = New Thread(AddressOf LeamosElTexto)
+        Dim Hilo = New Thread(AddressOf LeamosElTexto)
         ActualizaDatos()
-        Hilo0.Start()
+        Hilo.Start()
     End Sub
 
     Private Sub MenuLeerTexto_Click(sender As Object, e As EventArgs) Handles MenuLeerTexto.Click
         On Error Resume Next
-        Dim Hilo0 = New Thread(AddressOf LeamosElTexto)
+        Dim Hilo = New Thread(AddressOf LeamosElTexto)
         ActualizaDatos()
-        Hilo0.Start()
+        Hilo.Start()
     End Sub
 
     Private Sub MenuGuardarComo_Click(sender As Object, e As EventArgs) Handles MenuGuardarComo.Click
