@@ -15,7 +15,7 @@ Public Class Form1
         TextoALeer = TextBox1.Text
         Procedencia = TextBox2.Text
         If Len(TextoALeer) > 0 Then
-            Mensaje = "Reading Number Chars: " & Len(TextoALeer) & Space(1) & "Reading Number Words: " & CStr(TotalWordsCount(TextoALeer))
+            Mensaje = "Reading Number Chars: " & Len(TextoALeer) & Space(1) & "Reading Number Words: " & TotalWordsCount(TextoALeer)
         Else
             Mensaje = Nothing
         End If
@@ -98,7 +98,7 @@ Public Class Form1
                     FileData = FileData & TempFileData
                 Next
             Else
-                TempFileData = Space(CInt(FileLength))
+                TempFileData = Space(FileLength)
                 FileGet(FileNumber, TempFileData)
                 FileData = TempFileData
             End If
@@ -299,7 +299,7 @@ Public Class Form1
                 If Mensaje = Nothing Then
                     If ContadorTick >= 5 Then
                         ContadorTick = 0
-                        Mensaje = "Actually Number Chars: " & Len(TextBox1.Text) & Space(1) & "Actually Number Words: " & CStr(TotalWordsCount(TextBox1.Text))
+                        Mensaje = "Actually Number Chars: " & Len(TextBox1.Text) & Space(1) & "Actually Number Words: " & TotalWordsCount(TextBox1.Text)
                     Else
                         ContadorTick += 1
                     End If
@@ -310,7 +310,7 @@ Public Class Form1
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         On Error Resume Next
-        Mensaje = "Writing Number Chars: " & Len(TextBox1.Text) & Space(1) & "Writing Number Words: " & CStr(TotalWordsCount(TextBox1.Text))
+        Mensaje = "Writing Number Chars: " & Len(TextBox1.Text) & Space(1) & "Writing Number Words: " & TotalWordsCount(TextBox1.Text)
     End Sub
 
     Private Sub MenuAcercaDeTextToVoiceItem_Click(sender As Object, e As EventArgs) Handles MenuAcercaDeTextToVoiceItem.Click
